@@ -268,8 +268,9 @@ Public Class Main
         Dim start, tok As Single
         start = CSng(Microsoft.VisualBasic.DateAndTime.Timer)
         ' Busy-waits without pumping messages, so the form neither repaints nor takes clicks here.
-        ' SubArbuttonCaptionSet calls Update so the numbers are drawn before this blocks. tok
-        ' starts at 0, so the loop runs at least once.
+        ' SubArbuttonCaptionSet calls Update so the numbers are drawn, and DoEvents hands the last
+        ' of them to the screen before this blocks. tok starts at 0, so the loop runs at least once.
+        Application.DoEvents()
         Do While tok - start < MagicNjikan ' 指定秒数まで繰り返す
             tok = CSng(Microsoft.VisualBasic.DateAndTime.Timer)
         Loop

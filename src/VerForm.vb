@@ -1,0 +1,3 @@
+Public Class VerForm
+
+End Class
