@@ -26,11 +26,11 @@ Partial Class ResultForm
         '
         Me.Label1.Location = New System.Drawing.Point(10, 10)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(220, 120)
+        Me.Label1.Size = New System.Drawing.Size(220, 90)
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(10, 140)
+        Me.Button1.Location = New System.Drawing.Point(10, 110)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(70, 23)
         Me.Button1.TabIndex = 1
@@ -39,7 +39,7 @@ Partial Class ResultForm
         'Button2
         '
         Me.Button2.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.Button2.Location = New System.Drawing.Point(160, 140)
+        Me.Button2.Location = New System.Drawing.Point(160, 110)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(70, 23)
         Me.Button2.TabIndex = 0
@@ -51,7 +51,7 @@ Partial Class ResultForm
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.CancelButton = Me.Button2
-        Me.ClientSize = New System.Drawing.Size(240, 173)
+        Me.ClientSize = New System.Drawing.Size(240, 143)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Label1)
