@@ -106,60 +106,63 @@ Public Class Main
             FR = New System.IO.StreamReader(Str1, System.Text.Encoding.GetEncoding("Shift-JIS"))
             t = FR.ReadLine
             Do While Not IsNothing(t)
-                ' Unknown keys are ignored. A line without "=" or a value that fails to parse
-                ' throws here.
+                ' Unknown keys are ignored, and so is a known key whose value fails to parse or
+                ' that has no "=": its setting stays as it was.
                 s = t.Split(New Char() {"="c})
-                Select Case s(0)
-                    Case "Jikan" : MagicNjikan = Integer.Parse(s(1))
-                    Case "kosu" : MagicNKosu = Integer.Parse(s(1))
-                    Case "Gmode" : MagicNGmode = Integer.Parse(s(1))
-                    Case "Cjun" : MagicNCjun = Boolean.Parse(s(1))
-                    Case "Csta" : MagicNCsta = Integer.Parse(s(1))
-                    Case "Cend" : MagicNCend = Integer.Parse(s(1))
-                    Case "stsm" : MagicNstsm = Integer.Parse(s(1))
-                    Case "tkachi" : MagicNtkachi = Integer.Parse(s(1))
-                    Case "tmake" : MagicNtmake = Integer.Parse(s(1))
-                    Case "rkachi" : MagicNrkachi = Integer.Parse(s(1))
-                    Case "rmake" : MagicNrmake = Integer.Parse(s(1))
-                    Case "genzai" : MagicNgenzai = Integer.Parse(s(1))
-                    Case "maxno" : MagicNmaxno = Integer.Parse(s(1))
+                Try
+                    Select Case s(0)
+                        Case "Jikan" : MagicNjikan = Integer.Parse(s(1))
+                        Case "kosu" : MagicNKosu = Integer.Parse(s(1))
+                        Case "Gmode" : MagicNGmode = Integer.Parse(s(1))
+                        Case "Cjun" : MagicNCjun = Boolean.Parse(s(1))
+                        Case "Csta" : MagicNCsta = Integer.Parse(s(1))
+                        Case "Cend" : MagicNCend = Integer.Parse(s(1))
+                        Case "stsm" : MagicNstsm = Integer.Parse(s(1))
+                        Case "tkachi" : MagicNtkachi = Integer.Parse(s(1))
+                        Case "tmake" : MagicNtmake = Integer.Parse(s(1))
+                        Case "rkachi" : MagicNrkachi = Integer.Parse(s(1))
+                        Case "rmake" : MagicNrmake = Integer.Parse(s(1))
+                        Case "genzai" : MagicNgenzai = Integer.Parse(s(1))
+                        Case "maxno" : MagicNmaxno = Integer.Parse(s(1))
 
-                    ' Times are written and parsed with the current culture, so the file reads
-                    ' back only under the same decimal separator.
-                    Case "shtime01" : MagicNshtime(0, 1) = Single.Parse(s(1))
-                    Case "shtime02" : MagicNshtime(0, 2) = Single.Parse(s(1))
-                    Case "shtime03" : MagicNshtime(0, 3) = Single.Parse(s(1))
-                    Case "shtime04" : MagicNshtime(0, 4) = Single.Parse(s(1))
-                    Case "shtime05" : MagicNshtime(0, 5) = Single.Parse(s(1))
-                    Case "shtime06" : MagicNshtime(0, 6) = Single.Parse(s(1))
-                    Case "shtime07" : MagicNshtime(0, 7) = Single.Parse(s(1))
-                    Case "shtime08" : MagicNshtime(0, 8) = Single.Parse(s(1))
-                    Case "shtime09" : MagicNshtime(0, 9) = Single.Parse(s(1))
-                    Case "shtime010" : MagicNshtime(0, 10) = Single.Parse(s(1))
-                    Case "shtime011" : MagicNshtime(0, 11) = Single.Parse(s(1))
-                    Case "shtime012" : MagicNshtime(0, 12) = Single.Parse(s(1))
-                    Case "shtime013" : MagicNshtime(0, 13) = Single.Parse(s(1))
-                    Case "shtime014" : MagicNshtime(0, 14) = Single.Parse(s(1))
-                    Case "shtime015" : MagicNshtime(0, 15) = Single.Parse(s(1))
-                    Case "shtime016" : MagicNshtime(0, 16) = Single.Parse(s(1))
+                        ' Times are written and parsed with the current culture, so the file reads
+                        ' back only under the same decimal separator.
+                        Case "shtime01" : MagicNshtime(0, 1) = Single.Parse(s(1))
+                        Case "shtime02" : MagicNshtime(0, 2) = Single.Parse(s(1))
+                        Case "shtime03" : MagicNshtime(0, 3) = Single.Parse(s(1))
+                        Case "shtime04" : MagicNshtime(0, 4) = Single.Parse(s(1))
+                        Case "shtime05" : MagicNshtime(0, 5) = Single.Parse(s(1))
+                        Case "shtime06" : MagicNshtime(0, 6) = Single.Parse(s(1))
+                        Case "shtime07" : MagicNshtime(0, 7) = Single.Parse(s(1))
+                        Case "shtime08" : MagicNshtime(0, 8) = Single.Parse(s(1))
+                        Case "shtime09" : MagicNshtime(0, 9) = Single.Parse(s(1))
+                        Case "shtime010" : MagicNshtime(0, 10) = Single.Parse(s(1))
+                        Case "shtime011" : MagicNshtime(0, 11) = Single.Parse(s(1))
+                        Case "shtime012" : MagicNshtime(0, 12) = Single.Parse(s(1))
+                        Case "shtime013" : MagicNshtime(0, 13) = Single.Parse(s(1))
+                        Case "shtime014" : MagicNshtime(0, 14) = Single.Parse(s(1))
+                        Case "shtime015" : MagicNshtime(0, 15) = Single.Parse(s(1))
+                        Case "shtime016" : MagicNshtime(0, 16) = Single.Parse(s(1))
 
-                    Case "shtime11" : MagicNshtime(1, 1) = Single.Parse(s(1))
-                    Case "shtime12" : MagicNshtime(1, 2) = Single.Parse(s(1))
-                    Case "shtime13" : MagicNshtime(1, 3) = Single.Parse(s(1))
-                    Case "shtime14" : MagicNshtime(1, 4) = Single.Parse(s(1))
-                    Case "shtime15" : MagicNshtime(1, 5) = Single.Parse(s(1))
-                    Case "shtime16" : MagicNshtime(1, 6) = Single.Parse(s(1))
-                    Case "shtime17" : MagicNshtime(1, 7) = Single.Parse(s(1))
-                    Case "shtime18" : MagicNshtime(1, 8) = Single.Parse(s(1))
-                    Case "shtime19" : MagicNshtime(1, 9) = Single.Parse(s(1))
-                    Case "shtime110" : MagicNshtime(1, 10) = Single.Parse(s(1))
-                    Case "shtime111" : MagicNshtime(1, 11) = Single.Parse(s(1))
-                    Case "shtime112" : MagicNshtime(1, 12) = Single.Parse(s(1))
-                    Case "shtime113" : MagicNshtime(1, 13) = Single.Parse(s(1))
-                    Case "shtime114" : MagicNshtime(1, 14) = Single.Parse(s(1))
-                    Case "shtime115" : MagicNshtime(1, 15) = Single.Parse(s(1))
-                    Case "shtime116" : MagicNshtime(1, 16) = Single.Parse(s(1))
-                End Select
+                        Case "shtime11" : MagicNshtime(1, 1) = Single.Parse(s(1))
+                        Case "shtime12" : MagicNshtime(1, 2) = Single.Parse(s(1))
+                        Case "shtime13" : MagicNshtime(1, 3) = Single.Parse(s(1))
+                        Case "shtime14" : MagicNshtime(1, 4) = Single.Parse(s(1))
+                        Case "shtime15" : MagicNshtime(1, 5) = Single.Parse(s(1))
+                        Case "shtime16" : MagicNshtime(1, 6) = Single.Parse(s(1))
+                        Case "shtime17" : MagicNshtime(1, 7) = Single.Parse(s(1))
+                        Case "shtime18" : MagicNshtime(1, 8) = Single.Parse(s(1))
+                        Case "shtime19" : MagicNshtime(1, 9) = Single.Parse(s(1))
+                        Case "shtime110" : MagicNshtime(1, 10) = Single.Parse(s(1))
+                        Case "shtime111" : MagicNshtime(1, 11) = Single.Parse(s(1))
+                        Case "shtime112" : MagicNshtime(1, 12) = Single.Parse(s(1))
+                        Case "shtime113" : MagicNshtime(1, 13) = Single.Parse(s(1))
+                        Case "shtime114" : MagicNshtime(1, 14) = Single.Parse(s(1))
+                        Case "shtime115" : MagicNshtime(1, 15) = Single.Parse(s(1))
+                        Case "shtime116" : MagicNshtime(1, 16) = Single.Parse(s(1))
+                    End Select
+                Catch
+                End Try
                 t = FR.ReadLine
             Loop
             FR.Close()
@@ -270,9 +273,11 @@ Public Class Main
         ' Busy-waits without pumping messages, so the form neither repaints nor takes clicks here.
         ' SubArbuttonCaptionSet calls Update so the numbers are drawn, and DoEvents hands the last
         ' of them to the screen before this blocks. tok starts at 0, so the loop runs at least once.
+        ' Timer counts seconds since midnight and restarts at 0 there, so a day is added back.
         Application.DoEvents()
         Do While tok - start < MagicNjikan ' 指定秒数まで繰り返す
             tok = CSng(Microsoft.VisualBasic.DateAndTime.Timer)
+            If tok < start Then tok = tok + 86400
         Loop
     End Sub
     Public Sub SubHide()
@@ -301,8 +306,10 @@ Public Class Main
                 SubHide()
                 ' On the second press MagicNtimeout turns from the start timestamp into the
                 ' elapsed memorizing time. A start at 100.0 and a hide at 103.4 give 3.4 s, which
-                ' FunRec may store as a best time.
+                ' FunRec may store as a best time. A phase that spans midnight, where Timer restarts
+                ' at 0, gets a day added back.
                 MagicNtimeout = CSng(Microsoft.VisualBasic.DateAndTime.Timer - MagicNtimeout)
+                If MagicNtimeout < 0 Then MagicNtimeout = MagicNtimeout + 86400
                 Label1.Text = "枚数：" & Str(MagicNKosu) & "枚" & " 時間：" & Format(MagicNtimeout, "0.0 秒")
                 Button17.Text = "スタート"
             End If

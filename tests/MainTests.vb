@@ -31,6 +31,30 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Public Sub FixedTimeRoundEndsWhenMidnightFallsInTheWait()
+        Dim midnight As Threading.Timer = Nothing
+        Try
+            Play(Sub()
+                     ' スタート is pressed at 23:59 local time, and the clock passes midnight 0.3 s later.
+                     Dim minutes = (1439 - Math.Floor(Date.UtcNow.TimeOfDay.TotalMinutes) + 720) Mod 1440 - 720
+                     SetLocalOffset(minutes)
+                     midnight = New Threading.Timer(Sub() SetLocalOffset(minutes + 1), Nothing, 300, -1)
+                     Game.Button17.PerformClick()
+                     Assert.Equal(7, Enumerable.Range(0, 16).Count(Function(i) Cell(i).Text = "○"))
+                 End Sub)
+        Finally
+            midnight?.Dispose()
+            TimeZoneInfo.ClearCachedData()
+        End Try
+    End Sub
+
+    ''' <summary>Sets the local time zone that Timer reads; Mono caches it in TimeZoneInfo.</summary>
+    Private Shared Sub SetLocalOffset(ByVal minutes As Double)
+        Dim cache = GetType(TimeZoneInfo).GetField("s_cachedData", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        cache.GetType().GetField("_localTimeZone", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(cache, TimeZoneInfo.CreateCustomTimeZone("Test", TimeSpan.FromMinutes(minutes), "Test", "Test"))
+    End Sub
+
+    <Fact>
     Public Sub PickingInAscendingOrderWinsAndYesDealsANewRound()
         Play(Sub()
                  Game.MagicNjikan = 0
