@@ -500,7 +500,7 @@ Public Class Main
 
     End Sub
 
-    Private Sub Button1_lick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         SubButtonClick(0)
     End Sub
 
