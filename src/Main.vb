@@ -65,7 +65,7 @@ Public Class Main
         For i = 0 To 1
             For j = 1 To 16
                 ' Keys join row and column with no separator: row 0, column 10 writes
-                ' "shtime010=". readeini matches these exact strings, so any change here needs the
+                ' "shtime010=". readini matches these exact strings, so any change here needs the
                 ' same change there.
                 FW.Write("shtime" & Format(i, "0") & Format(j, "0=")) : FW.WriteLine(MagicNshtime(i, j))
             Next
@@ -73,7 +73,7 @@ Public Class Main
 
         FW.Close()
     End Sub
-    Private Sub readeini()
+    Private Sub readini()
         Dim Str1 As String
         Dim s(), t As String
         Dim FR As System.IO.StreamReader
@@ -464,7 +464,7 @@ Public Class Main
 
     Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
-        readeini()
+        readini()
         ' Seeds Rnd from the clock so each run gets a different layout.
         Randomize()
         MagicNkachi = 0
