@@ -287,15 +287,12 @@ Public Class Main
         Next
     End Sub
     Public Sub SubStart()
-        Dim start As Double
-
         If MagicNGmode = 0 Then
 
             SubStart1()
             SubWait()
             SubHide()
         Else
-            start = Microsoft.VisualBasic.DateAndTime.Timer ' 現在時刻(秒)を取得
             ' Button17's caption holds the timed-mode state: "スタート" shows the numbers, "かくす" hides
             ' them.
             If Button17.Text = "スタート" Then
