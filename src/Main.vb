@@ -269,14 +269,14 @@ Public Class Main
     End Sub
     Public Sub SubWait()
         Dim start, tok As Single
-        start = CSng(Microsoft.VisualBasic.DateAndTime.Timer)
+        start = Microsoft.VisualBasic.DateAndTime.Timer
         ' Busy-waits without pumping messages, so the form neither repaints nor takes clicks here.
         ' SubArbuttonCaptionSet calls Update so the numbers are drawn, and DoEvents hands the last
         ' of them to the screen before this blocks. tok starts at 0, so the loop runs at least once.
         ' Timer counts seconds since midnight and restarts at 0 there, so a day is added back.
         Application.DoEvents()
         Do While tok - start < MagicNjikan ' 指定秒数まで繰り返す
-            tok = CSng(Microsoft.VisualBasic.DateAndTime.Timer)
+            tok = Microsoft.VisualBasic.DateAndTime.Timer
             If tok < start Then tok = tok + 86400
         Loop
     End Sub
@@ -297,7 +297,7 @@ Public Class Main
             ' them.
             If Button17.Text = "スタート" Then
                 SubStart1()
-                MagicNtimeout = CSng(Microsoft.VisualBasic.DateAndTime.Timer)
+                MagicNtimeout = Microsoft.VisualBasic.DateAndTime.Timer
                 Button17.Text = "かくす"
             Else
                 SubHide()
@@ -305,7 +305,7 @@ Public Class Main
                 ' elapsed memorizing time. A start at 100.0 and a hide at 103.4 give 3.4 s, which
                 ' FunRec may store as a best time. A phase that spans midnight, where Timer restarts
                 ' at 0, gets a day added back.
-                MagicNtimeout = CSng(Microsoft.VisualBasic.DateAndTime.Timer - MagicNtimeout)
+                MagicNtimeout = Microsoft.VisualBasic.DateAndTime.Timer - MagicNtimeout
                 If MagicNtimeout < 0 Then MagicNtimeout = MagicNtimeout + 86400
                 Label1.Text = "枚数：" & Str(MagicNKosu) & "枚" & " 時間：" & Format(MagicNtimeout, "0.0 秒")
                 Button17.Text = "スタート"
